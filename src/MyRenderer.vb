@@ -1,0 +1,32 @@
+Public Class MyRenderer
+    Inherits ToolStripProfessionalRenderer
+
+    Public Sub New()
+        MyBase.New(New MyColorTable())
+    End Sub
+
+    Protected Overrides Sub OnRenderArrow(e As ToolStripArrowRenderEventArgs)
+        e.Graphics.SmoothingMode = Drawing2D.SmoothingMode.AntiAlias
+        Dim arrowRect = New Rectangle(e.ArrowRectangle.Location, e.ArrowRectangle.Size)
+        ' Shrinks 2 px per side horizontally and 6 px vertically, e.g. 16x16 becomes 12x4.
+        arrowRect.Inflate(-2, -6)
+        ' Always draws a right-pointing chevron: top-left, middle-right, bottom-left.
+        e.Graphics.DrawLines(Pens.Black, New Point() {
+                             New Point(arrowRect.Left, arrowRect.Top),
+                             New Point(arrowRect.Right, CInt(arrowRect.Top + arrowRect.Height / 2)),
+                             New Point(arrowRect.Left, arrowRect.Top + arrowRect.Height)})
+    End Sub
+
+    Protected Overrides Sub OnRenderItemCheck(e As ToolStripItemImageRenderEventArgs)
+        e.Graphics.SmoothingMode = Drawing2D.SmoothingMode.AntiAlias
+        Dim arrowRect = New Rectangle(e.ImageRectangle.Location, e.ImageRectangle.Size)
+        ' Shrinks 4 px per side horizontally and 6 px vertically, e.g. 16x16 becomes 8x4.
+        arrowRect.Inflate(-4, -6)
+        ' Tick runs from the left midpoint down to the bottom at one third of the width, then up
+        ' to the top-right corner.
+        e.Graphics.DrawLines(Pens.Black, New Point() {
+                             New Point(arrowRect.Left, CInt(arrowRect.Bottom - arrowRect.Height / 2)),
+                             New Point(CInt(arrowRect.Left + arrowRect.Width / 3), arrowRect.Bottom),
+                             New Point(arrowRect.Right, arrowRect.Top)})
+    End Sub
+End Class
