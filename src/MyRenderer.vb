@@ -19,14 +19,14 @@ Public Class MyRenderer
 
     Protected Overrides Sub OnRenderItemCheck(e As ToolStripItemImageRenderEventArgs)
         e.Graphics.SmoothingMode = Drawing2D.SmoothingMode.AntiAlias
-        Dim arrowRect = New Rectangle(e.ImageRectangle.Location, e.ImageRectangle.Size)
+        Dim checkRect = New Rectangle(e.ImageRectangle.Location, e.ImageRectangle.Size)
         ' Shrinks 4 px per side horizontally and 6 px vertically, e.g. 16x16 becomes 8x4.
-        arrowRect.Inflate(-4, -6)
+        checkRect.Inflate(-4, -6)
         ' Tick runs from the left midpoint down to the bottom at one third of the width, then up
         ' to the top-right corner.
         e.Graphics.DrawLines(Pens.Black, New Point() {
-                             New Point(arrowRect.Left, CInt(arrowRect.Bottom - arrowRect.Height / 2)),
-                             New Point(CInt(arrowRect.Left + arrowRect.Width / 3), arrowRect.Bottom),
-                             New Point(arrowRect.Right, arrowRect.Top)})
+                             New Point(checkRect.Left, CInt(checkRect.Bottom - checkRect.Height / 2)),
+                             New Point(CInt(checkRect.Left + checkRect.Width / 3), checkRect.Bottom),
+                             New Point(checkRect.Right, checkRect.Top)})
     End Sub
 End Class
