@@ -7,7 +7,7 @@ Public Class MyRenderer
 
     Protected Overrides Sub OnRenderArrow(e As ToolStripArrowRenderEventArgs)
         e.Graphics.SmoothingMode = Drawing2D.SmoothingMode.AntiAlias
-        Dim arrowRect = New Rectangle(e.ArrowRectangle.Location, e.ArrowRectangle.Size)
+        Dim arrowRect = e.ArrowRectangle
         ' Shrinks 2 px per side horizontally and 6 px vertically, e.g. 16x16 becomes 12x4.
         arrowRect.Inflate(-2, -6)
         ' Always draws a right-pointing chevron: top-left, middle-right, bottom-left.
@@ -19,7 +19,7 @@ Public Class MyRenderer
 
     Protected Overrides Sub OnRenderItemCheck(e As ToolStripItemImageRenderEventArgs)
         e.Graphics.SmoothingMode = Drawing2D.SmoothingMode.AntiAlias
-        Dim checkRect = New Rectangle(e.ImageRectangle.Location, e.ImageRectangle.Size)
+        Dim checkRect = e.ImageRectangle
         ' Shrinks 4 px per side horizontally and 6 px vertically, e.g. 16x16 becomes 8x4.
         checkRect.Inflate(-4, -6)
         ' Tick runs from the left midpoint down to the bottom at one third of the width, then up
