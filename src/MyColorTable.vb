@@ -4,8 +4,6 @@
 ''' </summary>
 Public Class MyColorTable
     Inherits ProfessionalColorTable
-    Public Sub New()
-    End Sub
     ''' <summary>
     ''' Border and selected colours are the same, so a highlighted item's border blends into its
     ''' fill.
